@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeFile="blockedipaddress.aspx.vb" Inherits="error_blockedipaddress" EnableSessionState="True" EnableEventValidation ="false" EnableViewState="True" ValidateRequest="true" ViewStateEncryptionMode="Always" %>
+<%@ Page Language="VB" AutoEventWireup="false" CodeBehind="blockedipaddress.aspx.vb" Inherits="error_blockedipaddress" EnableSessionState="True" EnableEventValidation ="false" EnableViewState="True" ValidateRequest="true" ViewStateEncryptionMode="Always" %>
 
 <!DOCTYPE html>
 
