@@ -8,7 +8,7 @@ Partial Class error_blockedipaddress
     Protected Sub Page_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         ' First load only; view state keeps the styling on postbacks.
-        If Page.isPostBack = false Then
+        If Page.IsPostBack = False Then
             litHead.Text = Environment.NewLine & Passwordstate.Common.ReturnCSSStyling()
         End If
 
